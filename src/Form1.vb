@@ -82,14 +82,14 @@ Public Class Form1
     Sub rsz(ByVal pic As String)
         'RESIZE FUNCTION
         Dim n, filename As String
-        filename = pic.Substring(pic.LastIndexOf("\") + 1)
+        filename = GetFileName(pic)
         ' This keeps the name up to its last dot. Folder mode only collects files matched by
         ' extension patterns, so their names always have a dot.
         n = filename.Substring(0, filename.LastIndexOf("."))
         Dim h, w As Int32
         ' The suffix is added only when a file with the target name already exists in the
-        ' destination.
-        If File.Exists(Text2.Text & "\" & n & "." & c3.Text) = True Then
+        ' destination. The saves below write the lower-case first three letters as extension.
+        If File.Exists(Combine(Text2.Text, n & "." & c3.Text.Substring(0, 3).ToLower())) = True Then
             n = n & "_renamed"
         End If
         If (c1.Text = "Pixels") Then
@@ -109,33 +109,33 @@ Public Class Form1
         ' These strings must match the c3 items exactly. Any other text saves nothing and leaves
         ' ok at 0.
         If c3.Text = "Jpg" Then
-            img.Save(Text2.Text + "\" + n + ".jpg", Imaging.ImageFormat.Jpeg)
+            img.Save(Combine(Text2.Text, n + ".jpg"), Imaging.ImageFormat.Jpeg)
             ' ok is set only after a save returns, so the caller shows success only when a file
             ' was written.
             ok = 1
         End If
         If c3.Text = "Bmp" Then
-            img.Save(Text2.Text + "\" + n + ".bmp", Imaging.ImageFormat.Bmp)
+            img.Save(Combine(Text2.Text, n + ".bmp"), Imaging.ImageFormat.Bmp)
             ok = 1
         End If
         If c3.Text = "Gif" Then
-            img.Save(Text2.Text + "\" + n + ".gif", Imaging.ImageFormat.Gif)
+            img.Save(Combine(Text2.Text, n + ".gif"), Imaging.ImageFormat.Gif)
             ok = 1
         End If
         If c3.Text = "Tiff" Then
-            img.Save(Text2.Text + "\" + n + ".tif", Imaging.ImageFormat.Tiff)
+            img.Save(Combine(Text2.Text, n + ".tif"), Imaging.ImageFormat.Tiff)
             ok = 1
         End If
         If c3.Text = "Png" Then
-            img.Save(Text2.Text + "\" + n + ".png", Imaging.ImageFormat.Png)
+            img.Save(Combine(Text2.Text, n + ".png"), Imaging.ImageFormat.Png)
             ok = 1
         End If
         If c3.Text = "Emf" Then
-            img.Save(Text2.Text + "\" + n + ".emf", Imaging.ImageFormat.Emf)
+            img.Save(Combine(Text2.Text, n + ".emf"), Imaging.ImageFormat.Emf)
             ok = 1
         End If
         If c3.Text = "Wmf" Then
-            img.Save(Text2.Text + "\" + n + ".wmf", Imaging.ImageFormat.Wmf)
+            img.Save(Combine(Text2.Text, n + ".wmf"), Imaging.ImageFormat.Wmf)
             ok = 1
         End If
 
