@@ -43,7 +43,10 @@ Public Class Form1
             dfile.ShowDialog()
             Text1.Text = dfile.FileName
             If (Text1.Text <> "") Then
+                ' The picture this replaces is released, so its file is no longer held open.
+                Dim old As Image = Picture.Image
                 Picture.Image = Image.FromFile(Text1.Text)
+                If old IsNot p1.Image Then old.Dispose()
             End If
         Else 'GET FOLDER FOR MULTIPLE IMAGES
             folder.ShowDialog()
@@ -93,8 +96,8 @@ Public Class Form1
             n = n & "_renamed"
         End If
         If (c1.Text = "Pixels") Then
-            w = CInt(Text3.Text)
-            h = CInt(Text4.Text)
+            w = Val(Text3.Text)
+            h = Val(Text4.Text)
         Else
             ' Percent mode scales the loaded picture's own size, so 800 x 600 at 50 and 25 gives
             ' 400 x 150.
@@ -138,6 +141,7 @@ Public Class Form1
             img.Save(Combine(Text2.Text, n + ".wmf"), Imaging.ImageFormat.Wmf)
             ok = 1
         End If
+        img.Dispose()
 
     End Sub
 
@@ -148,59 +152,67 @@ Public Class Form1
         Button1.Enabled = False
         Button2.Enabled = False
         Button3.Enabled = False
-        If Text1.Text = "" Then
-            MsgBox("Please select a source...", , "ImRe 2.1")
-        ElseIf Text2.Text = "" Then
-            MsgBox("Please select a destination...", , "ImRe 2.1")
-        ElseIf Text3.Text = "" Then
-            MsgBox("Please select a valid width...", , "ImRe 2.1")
-        ElseIf Text4.Text = "" Then
-            MsgBox("Please select a valid height...", , "ImRe 2.1")
-        Else
-            'SINGLE OR MULTIPLE IMAGE?
-            If Rb1.Checked = True Then 'SINGLE
-                rsz(Text1.Text)
-                If ok = 1 Then
-                    MsgBox("Image Resized", , "ImRe 2.1")
-                End If
-            Else 'MULTIPLE
-                Dim s As String
-                Dim sc As New Collections.Specialized.StringCollection
-                'GET FILES OF ALL TYPES
-                sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.emf"))
-                sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.wmf"))
-                sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.jpg"))
-                sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.bmp"))
-                sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.gif"))
-                sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.tif"))
-                sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.png"))
-                sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.jpe"))
-                sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.jpeg"))
-                sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.tiff"))
-                'RESIZE EACH PICTURE
-                For Each s In sc
-                    ' Lets the preview repaint between files. The buttons and options are disabled
-                    ' during the run, so the user cannot start a second run meanwhile.
-                    Application.DoEvents()
-                    ' This load must come before rsz, which reads the image back from Picture.
-                    Picture.Image = Image.FromFile(s)
-                    rsz(s)
-                Next
-                ' ok stays 0 when the folder had no matching files.
-                If ok = 1 Then
-                    MsgBox("Images Resized", , "ImRe 2.1")
-                Else
-                    MsgBox("No images to resize", , "ImRe 2.1")
+        Try
+            If Text1.Text = "" Then
+                MsgBox("Please select a source...", , "ImRe 2.1")
+            ElseIf Text2.Text = "" Then
+                MsgBox("Please select a destination...", , "ImRe 2.1")
+            ElseIf Val(Text3.Text) < 1 Then
+                MsgBox("Please select a valid width...", , "ImRe 2.1")
+            ElseIf Val(Text4.Text) < 1 Then
+                MsgBox("Please select a valid height...", , "ImRe 2.1")
+            Else
+                'SINGLE OR MULTIPLE IMAGE?
+                If Rb1.Checked = True Then 'SINGLE
+                    rsz(Text1.Text)
+                    If ok = 1 Then
+                        MsgBox("Image Resized", , "ImRe 2.1")
+                    End If
+                Else 'MULTIPLE
+                    Dim s As String
+                    Dim sc As New Collections.Specialized.StringCollection
+                    'GET FILES OF ALL TYPES
+                    sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.emf"))
+                    sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.wmf"))
+                    sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.jpg"))
+                    sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.bmp"))
+                    sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.gif"))
+                    sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.tif"))
+                    sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.png"))
+                    sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.jpe"))
+                    sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.jpeg"))
+                    sc.AddRange(System.IO.Directory.GetFiles(Text1.Text, "*.tiff"))
+                    'RESIZE EACH PICTURE
+                    ' Distinct keeps a file that two patterns match from being resized twice: on
+                    ' Windows, *.jpe and *.tif also match .jpeg and .tiff.
+                    For Each s In sc.Cast(Of String)().Distinct()
+                        ' Lets the preview repaint between files. The buttons and options are disabled
+                        ' during the run, so the user cannot start a second run meanwhile.
+                        Application.DoEvents()
+                        ' This load must come before rsz, which reads the image back from Picture.
+                        ' The picture it replaces is released, unless it is p's stored one.
+                        Dim old As Image = Picture.Image
+                        Picture.Image = Image.FromFile(s)
+                        If old IsNot p.Image Then old.Dispose()
+                        rsz(s)
+                    Next
+                    ' ok stays 0 when the folder had no matching files.
+                    If ok = 1 Then
+                        MsgBox("Images Resized", , "ImRe 2.1")
+                    Else
+                        MsgBox("No images to resize", , "ImRe 2.1")
+                    End If
                 End If
             End If
-        End If
-        ' This runs after every branch, including the validation messages, so the form is never
-        ' left locked.
-        Rb1.Enabled = True
-        Rb2.Enabled = True
-        Button1.Enabled = True
-        Button2.Enabled = True
-        Button3.Enabled = True
+        Finally
+            ' This runs after every branch, including the validation messages and a file that
+            ' fails to load or save, so the form is never left locked.
+            Rb1.Enabled = True
+            Rb2.Enabled = True
+            Button1.Enabled = True
+            Button2.Enabled = True
+            Button3.Enabled = True
+        End Try
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked

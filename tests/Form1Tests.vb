@@ -63,6 +63,12 @@ Public Class Form1Tests
         f.Button2.PerformClick()
     End Sub
 
+    Private Sub FormIsUsable()
+        For Each c As Control In {f.Rb1, f.Rb2, f.Button1, f.Button2, f.Button3}
+            Assert.True(c.Enabled, c.Name)
+        Next
+    End Sub
+
     Private Function SizeOf(ByVal file As String) As Size
         Using i = Image.FromFile(file)
             Return i.Size
@@ -139,6 +145,14 @@ Public Class Form1Tests
         For Each name In {"a", "b", "c"}
             Assert.Equal(New Size(40, 30), SizeOf(Path.Combine(dst, name & ".jpg")))
         Next
+        ' A second run releases the picture the first one left loaded.
+        Dim shown = f.Picture.Image
+        Assert.Equal({"Images Resized"}, Process())
+        Assert.Throws(Of ArgumentException)(Function() shown.Width)
+        ' A file that is no picture stops the run, and the form is usable again.
+        File.WriteAllText(Path.Combine(src, "d.png"), "not a picture")
+        Assert.ThrowsAny(Of Exception)(Sub() Process())
+        FormIsUsable()
     End Sub
 
     <Fact>
@@ -152,17 +166,19 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub EachMissingFieldIsNamedAndTheFormStaysUsable()
+    Public Sub EachMissingOrInvalidFieldIsNamedAndTheFormStaysUsable()
         Assert.Equal({"Please select a source..."}, Process())
         f.Text1.Text = Picture("a.png", ImageFormat.Png)
         Assert.Equal({"Please select a destination..."}, Process())
         f.Text2.Text = dst
         Assert.Equal({"Please select a valid width..."}, Process())
+        f.Text3.Text = "0"
+        Assert.Equal({"Please select a valid width..."}, Process())
         f.Text3.Text = "40"
         Assert.Equal({"Please select a valid height..."}, Process())
-        For Each c As Control In {f.Rb1, f.Rb2, f.Button1, f.Button2, f.Button3}
-            Assert.True(c.Enabled, c.Name)
-        Next
+        f.Text4.Text = "x"
+        Assert.Equal({"Please select a valid height..."}, Process())
+        FormIsUsable()
         Assert.Empty(Directory.GetFiles(dst))
     End Sub
 
