@@ -29,7 +29,7 @@ Public Class Form1Tests
             If o Is f Then Continue For
             Dim text = o.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If text Is Nothing Then
-                CType(o.AcceptButton, Button).PerformClick()
+                o.AcceptButton.PerformClick()
             Else
                 messages.Add(text.GetValue(o))
                 o.Close()
